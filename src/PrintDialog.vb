@@ -62,7 +62,7 @@ Public Class PrintDialog
         Me.Close()
     End Sub
 
-    Private Function CalculateAirflow(ByVal airFlow As Double) As Double
+    Friend Shared Function CalculateAirflow(ByVal airFlow As Double) As Double
         Dim factor As Double = 1
 
         ' The combo item order must match these branches: index 1 gives 7200 * (1/3600) = 2.0,
