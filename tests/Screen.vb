@@ -114,6 +114,13 @@ Public Module User
         Main.btnAdd_Click(Nothing, Nothing)
     End Sub
 
+    Public Sub EnterPassword(ByVal password As String)
+        Dim dialog As New ModeSelect
+        dialog.Show()
+        dialog.Controls("tbPassword").Text = password
+        CType(dialog.Controls("btnEnter"), Button).PerformClick()
+    End Sub
+
     Public Function GridColumn(ByVal column As String) As String()
         Return (From row As DataGridViewRow In Main.grdProject.Rows Select CStr(row.Cells(column).FormattedValue)).ToArray()
     End Function

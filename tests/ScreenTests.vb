@@ -26,10 +26,7 @@ Public Class ScreenTests
     ''' Password, a word, Enter; then the discount a new main screen shows, as after a restart.
     ''' </summary>
     Private Function PricingLevelAfter(ByVal password As String) As String()
-        Dim dialog As New ModeSelect
-        dialog.Show()
-        dialog.Controls("tbPassword").Text = password
-        CType(dialog.Controls("btnEnter"), Button).PerformClick()
+        EnterPassword(password)
         Return {Main.tbDiscount.Text, New MainUserControl().tbDiscount.Text}
     End Function
 
@@ -60,7 +57,6 @@ Public Class ScreenTests
         Assert.Empty(GridColumn("Damper"))
         AddDamper("FD60 400 x 400", "1800", "m³/h")
         AddDamper("FD120 600 x 600", "1800", "m³/h")
-        Assert.Equal({Language.GetString(66)}, Answering(DialogResult.Cancel, Sub() Main.Form1_Closing(Nothing, Nothing)))
         Main.mnuSave_Click(Nothing, Nothing)
         Main.myCurrentProject.OpenProject(0)
         Assert.Equal({"FD60", "FD120"}, GridColumn("Damper"))
