@@ -6,7 +6,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 
-if ! command -v mono xvfb-run xdotool cupsd pdftotext pg_ctlcluster > /dev/null || [ ! -e /usr/share/ppd/cups-pdf ]; then
+if ! type -P mono xvfb-run xdotool cupsd pdftotext pg_ctlcluster > /dev/null || [ ! -e /usr/share/ppd/cups-pdf ]; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb xauth xdotool \
         postgresql cups printer-driver-cups-pdf poppler-utils > /dev/null
