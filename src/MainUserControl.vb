@@ -70,6 +70,8 @@ Public Class MainUserControl
         If userChanges AndAlso MessageBox.Show(Language.GetString(66), Language.GetString(44), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             mnuSave_Click(sender, e)
         End If
+        ' Application.Exit in CloseApplication closes the window again, which runs this handler a
+        ' second time: by then nothing is unsaved and the main screen is off the window.
         userChanges = False
         Dim application As ApplicationControl = TryCast(ParentForm, ApplicationControl)
         If application IsNot Nothing Then
