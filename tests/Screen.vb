@@ -35,8 +35,8 @@ Public Module Screen
         For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(form) form IsNot screenForm).ToList()
             dialog.Close()
         Next
-        Sql(BrameNex.My.Settings.Default.SavedProjectsConnectionString, "DROP TABLE IF EXISTS project0, project1, project2, project3")
-        Sql(BrameNex.My.Settings.Default.ProjectHeadersConnectionString, "DROP TABLE IF EXISTS projectinfo0, projectinfo1, projectinfo2, projectinfo3; UPDATE projectnumber SET nextnumber = 0")
+        Execute(BrameNex.My.Settings.Default.SavedProjectsConnectionString, "DROP TABLE IF EXISTS project0, project1, project2, project3")
+        Execute(BrameNex.My.Settings.Default.ProjectHeadersConnectionString, "DROP TABLE IF EXISTS projectinfo0, projectinfo1, projectinfo2, projectinfo3; UPDATE projectnumber SET nextnumber = 0")
         Main.myCurrentProject.Header = New ProjectLibrary.ProjectHeader
         Main.myCurrentProject.ProjectDataSet.Tables("Project").Clear()
         For Each box As TextBox In {Main.txtProjectName, Main.txtQuoteNumber, Main.txtDate, Main.txtResponsibleSales}
@@ -44,13 +44,6 @@ Public Module Screen
         Next
         Main.SetUserChanges(False)
     End Sub
-
-    Public Function Sql(ByVal connectionString As String, ByVal text As String) As Object
-        Using connection As New Npgsql.NpgsqlConnection(connectionString)
-            connection.Open()
-            Return New Npgsql.NpgsqlCommand(text, connection).ExecuteScalar()
-        End Using
-    End Function
 
     ''' <summary>
     ''' Runs action and answers each message box or dialog that it opens with answer; returns what
@@ -126,6 +119,6 @@ Public Module User
     End Function
 
     Public Function StoredRows(ByVal projectNumber As Integer) As Integer
-        Return CInt(Sql(BrameNex.My.Settings.Default.SavedProjectsConnectionString, "SELECT count(*) FROM project" & projectNumber))
+        Return CInt(Execute(BrameNex.My.Settings.Default.SavedProjectsConnectionString, "SELECT count(*) FROM project" & projectNumber))
     End Function
 End Module
