@@ -28,6 +28,7 @@ Public Class DeleteProjectDialog
         ' Add any initialization after the InitializeComponent() call.
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler FormClosed, AddressOf defaultInstance_FormClosed
         End If
 
         Dim LanguageResources As ComponentResourceManager = New DRALARENComponentResourceManager(Me.GetType(), Thread.CurrentThread.CurrentUICulture)
@@ -41,7 +42,6 @@ Public Class DeleteProjectDialog
 
             If (defaultInstance Is Nothing) Then
                 defaultInstance = New DeleteProjectDialog()
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
 
             Return defaultInstance

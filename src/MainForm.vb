@@ -17,6 +17,7 @@ Public Class MainForm
         muc.Dock = DockStyle.Fill
         Controls.Add(muc)
         muc.UpdateDrawLogo(True)
+        AddHandler FormClosing, AddressOf muc.Form1_Closing
     End Sub
 
     Private Shared defaultInstance As MainForm
@@ -25,8 +26,6 @@ Public Class MainForm
         Get
             If (defaultInstance Is Nothing) Then
                 defaultInstance = New MainForm
-                ' The closing handler is attached only when Default builds the form itself.
-                AddHandler defaultInstance.FormClosing, AddressOf defaultInstance.muc.Form1_Closing
             End If
 
             Return defaultInstance

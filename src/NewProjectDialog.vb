@@ -17,6 +17,7 @@ Public Class NewProjectDialog
         ' Add any initialization after the InitializeComponent() call.
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler FormClosed, AddressOf defaultInstance_FormClosed
         End If
 
         ' Built for the current UI culture. It must come after InitializeComponent, because the
@@ -31,8 +32,6 @@ Public Class NewProjectDialog
                 ' A fresh form is created whenever there is no default instance, including after a
                 ' close has cleared it.
                 defaultInstance = New NewProjectDialog
-
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
         End Get

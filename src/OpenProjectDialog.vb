@@ -20,6 +20,7 @@ Public Class OpenProjectDialog
         ' Add any initialization after the InitializeComponent() call.
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler FormClosed, AddressOf defaultInstance_FormClosed
         End If
 
         Dim resources As System.ComponentModel.ComponentResourceManager = New DRALARENComponentResourceManager(Me.GetType, Threading.Thread.CurrentThread.CurrentUICulture)
@@ -30,8 +31,6 @@ Public Class OpenProjectDialog
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New OpenProjectDialog
-
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
         End Get

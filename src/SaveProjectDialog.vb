@@ -8,9 +8,12 @@ Public Class SaveProjectDialog
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        ' Only the first instance made with New becomes the default; the FormClosed handler that
-        ' clears it is attached only in Default.
-        If defaultInstance Is Nothing Then defaultInstance = Me
+        ' The first instance built becomes the default. Clearing the field on close makes the next
+        ' Default call build a new dialog instead of returning the closed one.
+        If defaultInstance Is Nothing Then
+            defaultInstance = Me
+            AddHandler FormClosed, AddressOf defaultInstance_FormClosed
+        End If
 
         Dim resources As New DRALARENComponentResourceManager(Me.GetType, Threading.Thread.CurrentThread.CurrentUICulture)
         UpdateLanguage(resources)
@@ -21,13 +24,6 @@ Public Class SaveProjectDialog
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New SaveProjectDialog
-
-
-                ' Clearing the field on close makes the next Default call build a new dialog
-                ' instead of returning the closed one.
-                AddHandler defaultInstance.FormClosed,
-                            AddressOf defaultInstance_FormClosed
-
             End If
             Return defaultInstance
         End Get

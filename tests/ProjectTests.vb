@@ -112,6 +112,26 @@ Public Class ProjectTests
         Assert.Equal({"FD120"}, GridColumn("Damper"))
     End Sub
 
+    ''' <summary>
+    ''' Default and Show, then a dialog built with New, shown and closed: Default builds a new one.
+    ''' </summary>
+    Private Sub BuiltWithNewAndClosed(Of T As {Form, New})(ByVal [default] As Func(Of T))
+        [default]().Show()
+        [default]().Close()
+        Dim built As New T
+        built.Show()
+        built.Close()
+        Assert.False([default]().IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AProjectDialogBuiltWithNewIsNoLongerTheDefaultOnceClosed()
+        BuiltWithNewAndClosed(Function() NewProjectDialog.Default)
+        BuiltWithNewAndClosed(Function() OpenProjectDialog.Default)
+        BuiltWithNewAndClosed(Function() SaveProjectDialog.Default)
+        BuiltWithNewAndClosed(Function() DeleteProjectDialog.Default)
+    End Sub
+
     <Fact>
     Public Sub DeleteRemovesThePickedProjectAndNumbersTheRestAgain()
         For Each name As String In {"Alpha", "Beta", "Gamma"}
