@@ -72,9 +72,10 @@ Public Class NewProjectDialog
                 result = MessageBox.Show(Language.GetString(4) & " " & txtProjectName.Text & " " & Language.GetString(2), Language.GetString(44), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
                 Select Case result
                     Case DialogResult.Yes
-                        ' Yes clears the old project's rows but keeps its ID. The header is then
-                        ' overwritten at that ID.
+                        ' Yes clears the old project's rows, stored and open, but keeps its ID. The
+                        ' header is then overwritten at that ID.
                         MainUserControl.Default.myCurrentProject.DeleteProjectRows(myID)
+                        MainUserControl.Default.myCurrentProject.ProjectDataSet.Tables("Project").Clear()
                     Case DialogResult.No
                         Exit Sub
                 End Select

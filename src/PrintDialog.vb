@@ -86,9 +86,11 @@ Public Class PrintDialog
 
         dataGridView = MainUserControl.Default.grdProject
 
-        ' Double.Parse uses the current culture and throws on empty or non-numeric text, so
-        ' loading fails.
-        airFlow = Double.Parse(MainUserControl.Default.tbAirFlow.Text)
+        ' Only the damper printout uses the air flow, so the project prints with an empty or
+        ' non-numeric air flow box. Double.Parse uses the current culture.
+        If _printOp = PrintOperation.PrintDamper Then
+            airFlow = Double.Parse(MainUserControl.Default.tbAirFlow.Text)
+        End If
         ' The factor comes from the combo selection at load time.
         calculatedAirFlow = CalculateAirflow(airFlow)
         damper = MainUserControl.Default.myDamper

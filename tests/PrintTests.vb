@@ -44,6 +44,7 @@ Public Class PrintTests
         AddDamper("FD60 200 x 200", "0.1", "m³/s")
         AddDamper("FD60 600 x 400", "0.2", "m³/s")
         AddDamper("FD120 400 x 400", "0.3", "m³/s")
+        Main.tbAirFlow.Text = ""
 
         Dim text As String = Printed(PrintDialog.PrintOperation.PrintProject)
 

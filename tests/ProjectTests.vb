@@ -38,7 +38,9 @@ Public Class ProjectTests
         Assert.Equal(1, Main.myCurrentProject.Header.myProjectNumber)
         Assert.Equal("Beta", Main.txtProjectName.Text)
 
+        AddDamper("FD60 400 x 400", "1800", "m³/h")
         CreateProject("Alpha", DialogResult.Yes)
+        Assert.Empty(GridColumn("Damper"))
         Assert.Equal(0, Main.myCurrentProject.Header.myProjectNumber)
         Assert.Equal(0, Library.ProjectNameExists("Alpha"))
         Assert.Equal(-1, Library.ProjectNameExists("Gamma"))
