@@ -74,21 +74,21 @@ Public Class SaveProjectDialog
             Exit Sub
         End If
 
-        Dim Res As Integer
-        Dim m As DialogResult
+        Dim projectNumber As Integer
+        Dim result As DialogResult
 
         ' -1 means no project has this name; any other value is that project's number and is
         ' reused.
-        Res = MainUserControl.Default.myCurrentProject.ProjectLibrary.ProjectNameExists(txtProjectName.Text)
+        projectNumber = MainUserControl.Default.myCurrentProject.ProjectLibrary.ProjectNameExists(txtProjectName.Text)
 
 
-        If Res <> -1 Then
-            m = MessageBox.Show(Language.GetString(4) & " " & txtProjectName.Text & " " & Language.GetString(2), Language.GetString(44), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-            Select Case m
+        If projectNumber <> -1 Then
+            result = MessageBox.Show(Language.GetString(4) & " " & txtProjectName.Text & " " & Language.GetString(2), Language.GetString(44), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+            Select Case result
                 Case Windows.Forms.DialogResult.Yes
-                    MainUserControl.Default.myCurrentProject.ProjectLibrary.UpdateProjectInformation(Res, txtProjectName.Text, txtQuoteNumber.Text, txtDate.Text, txtResponsibleSales.Text)
+                    MainUserControl.Default.myCurrentProject.ProjectLibrary.UpdateProjectInformation(projectNumber, txtProjectName.Text, txtQuoteNumber.Text, txtDate.Text, txtResponsibleSales.Text)
 
-                    MainUserControl.Default.myCurrentProject.Header.myProjectNumber = Res
+                    MainUserControl.Default.myCurrentProject.Header.myProjectNumber = projectNumber
                     MainUserControl.Default.myCurrentProject.Header.myDate = txtDate.Text
                     MainUserControl.Default.myCurrentProject.Header.ProjectName = txtProjectName.Text
                     MainUserControl.Default.myCurrentProject.Header.QuoteNumber = txtQuoteNumber.Text
@@ -99,17 +99,17 @@ Public Class SaveProjectDialog
             End Select
         Else
 
-            ' Res is read before UseNextProjectNumber, and that same Res is used for the table,
-            ' the record and the header.
-            Res = MainUserControl.Default.myCurrentProject.ProjectLibrary.GetNextProjectNumber
+            ' projectNumber is read before UseNextProjectNumber, and that same number is used for the
+            ' table, the record and the header.
+            projectNumber = MainUserControl.Default.myCurrentProject.ProjectLibrary.GetNextProjectNumber
 
             MainUserControl.Default.myCurrentProject.ProjectLibrary.UseNextProjectNumber()
 
-            MainUserControl.Default.myCurrentProject.ProjectLibrary.CreateProjectInfoTable(Res)
+            MainUserControl.Default.myCurrentProject.ProjectLibrary.CreateProjectInfoTable(projectNumber)
 
-            MainUserControl.Default.myCurrentProject.ProjectLibrary.AddProjectInformation(Res, txtProjectName.Text, txtQuoteNumber.Text, txtDate.Text, txtResponsibleSales.Text)
+            MainUserControl.Default.myCurrentProject.ProjectLibrary.AddProjectInformation(projectNumber, txtProjectName.Text, txtQuoteNumber.Text, txtDate.Text, txtResponsibleSales.Text)
 
-            MainUserControl.Default.myCurrentProject.Header.myProjectNumber = Res
+            MainUserControl.Default.myCurrentProject.Header.myProjectNumber = projectNumber
             MainUserControl.Default.myCurrentProject.Header.myDate = txtDate.Text
             MainUserControl.Default.myCurrentProject.Header.ProjectName = txtProjectName.Text
             MainUserControl.Default.myCurrentProject.Header.QuoteNumber = txtQuoteNumber.Text
