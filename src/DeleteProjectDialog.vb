@@ -7,12 +7,7 @@ Imports System.Drawing.SystemColors
 Imports System.Char
 Imports DRALAREN_Damper_Selector_Database.ProjectLibrary
 Imports DRALAREN_Damper_Selector_Database.ProjectData
-Imports DRALAREN_Damper_Selector_Database.CasLibrary
-Imports DRALAREN_Damper_Selector_Database.CasData
-Imports DRALAREN_Damper_Selector_Database.CasLabels
-Imports DRALAREN_Damper_Selector.LanguageHandling
 Imports DRALAREN_Damper_Selector.Languages
-Imports DRALAREN_Damper_Selector.Graphics
 ''' <summary>
 ''' Lists every saved project except the open one and deletes the selected one after the user
 ''' confirms.
