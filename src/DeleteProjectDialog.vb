@@ -97,9 +97,9 @@ Public Class DeleteProjectDialog
         If ProjectIndex = MainUserControl.Default.myCurrentProject.Header.myProjectNumber Then
             MessageBox.Show(Language.GetString(71), Language.GetString(18), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            Dim Message As DialogResult = MessageBox.Show(Language.GetString(9) + txtProjectName.Text + "?", Language.GetString(18), _
+            Dim result As DialogResult = MessageBox.Show(Language.GetString(9) + txtProjectName.Text + "?", Language.GetString(18), _
                                                           MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            Select Case Message
+            Select Case result
                 Case DialogResult.Yes
                     MainUserControl.Default.myCurrentProject.ProjectLibrary.DeleteProjectInfoTable(ProjectIndex)
                     ' Renumbering closes the gap so the numbers stay 0 to count-1, which
