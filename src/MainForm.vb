@@ -17,7 +17,7 @@ Public Class MainForm
         muc.Dock = DockStyle.Fill
         Controls.Add(muc)
         muc.UpdateDrawLogo(True)
-        AddHandler FormClosing, AddressOf muc.Form1_Closing
+        AddHandler FormClosing, AddressOf muc.MainForm_Closing
     End Sub
 
     Private Shared defaultInstance As MainForm

@@ -66,7 +66,7 @@ Public Class MainUserControl
     ''' <summary>
     ''' Asks whether unsaved changes are to be saved, then ends the program.
     ''' </summary>
-    Public Sub Form1_Closing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Public Sub MainForm_Closing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
         If userChanges AndAlso MessageBox.Show(Language.GetString(66), Language.GetString(44), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             mnuSave_Click(sender, e)
         End If
