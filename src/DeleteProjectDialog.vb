@@ -98,7 +98,7 @@ Public Class DeleteProjectDialog
             MessageBox.Show(Language.GetString(71), Language.GetString(18), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             Dim result As DialogResult = MessageBox.Show(Language.GetString(9) + txtProjectName.Text + "?", Language.GetString(18), _
-                                                          MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+                                                         MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             Select Case result
                 Case DialogResult.Yes
                     MainUserControl.Default.myCurrentProject.ProjectLibrary.DeleteProjectInfoTable(ProjectIndex)
